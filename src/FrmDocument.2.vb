@@ -21,19 +21,8 @@ Partial Public Class FrmDocument
 
 #Region "Doküman Gezgini"
     Friend Shared Function ExplorerFileTypeIcon(extension As String) As System.Drawing.Bitmap
-        Dim info As New ExplorerShellFileInfo
-        Try
-            If ExplorerShellIcon("document" & extension, 128UI, info, CUInt(Marshal.SizeOf(info)), 273UI) <> IntPtr.Zero AndAlso info.IconHandle <> IntPtr.Zero Then
-                Using icon = System.Drawing.Icon.FromHandle(info.IconHandle)
-                    Return icon.ToBitmap
-                End Using
-            End If
-            Return System.Drawing.SystemIcons.Application.ToBitmap
-        Finally
-            ' Icon.FromHandle does not take ownership of the handle, so it is destroyed here on
-            ' every path. ToBitmap has already copied the image by then.
-            If info.IconHandle <> IntPtr.Zero Then DestroyIcon(info.IconHandle)
-        End Try
+        ' A file that is not there gets the icon of its type, drawn from the extension.
+        Return CType(New ObredexKaliteCommon.Obredex.Doc.IO().Dosyabitmap("document" & extension), System.Drawing.Bitmap)
     End Function
 
     Private Function ExplorerFileIconIndex(extension As String, filePath As String) As Integer

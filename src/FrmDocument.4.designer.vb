@@ -32,7 +32,7 @@ Partial Class FrmDocument
     Friend WithEvents RepositoryItemImageEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemImageEdit
     Friend WithEvents txtDocBagId As DevExpress.XtraEditors.TextEdit
     Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents UserObredexPreview2 As ObredexPreview.userObredexPreview
+    Friend WithEvents UserObredexPreview2 As userTfonPreview
     Friend WithEvents BarSubItemDocumentView As DevExpress.XtraBars.BarSubItem
     Friend WithEvents BarViewPublished As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents BarViewWorking As DevExpress.XtraBars.BarButtonItem

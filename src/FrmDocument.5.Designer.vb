@@ -52,22 +52,12 @@ Partial Class FrmDocument
 
     Private Enum DokumanDurum As Integer
         Taslak = 0
+        Yeni = Taslak
         OnayBekliyor = 1
         Yururlukte = 2
         Reddedildi = 3
         Arsivde = 4
     End Enum
-
-    <StructLayout(LayoutKind.Sequential, CharSet:=CharSet.Unicode)>
-    Private Structure ExplorerShellFileInfo
-        Public IconHandle As IntPtr
-        Public IconIndex As Integer
-        Public Attributes As UInteger
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260)>
-        Public DisplayName As String
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=80)>
-        Public TypeName As String
-    End Structure
 
     Private Structure KlasorYetkiBilgisi
         Public Okuma As Boolean

@@ -251,7 +251,7 @@ Partial Class FrmDocument
         Me.RepositoryItemPictureEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit()
         Me.RepositoryItemImageEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemImageEdit()
         Me.TabNavigationPagePreview = New DevExpress.XtraBars.Navigation.TabNavigationPage()
-        Me.UserObredexPreview2 = New ObredexPreview.userObredexPreview()
+        Me.UserObredexPreview2 = New userTfonPreview()
         Me.TabNavigationPage2 = New DevExpress.XtraBars.Navigation.TabNavigationPage()
         Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
         Me.PopupMenu1 = New DevExpress.XtraBars.PopupMenu(Me.components)

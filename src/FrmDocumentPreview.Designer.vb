@@ -22,7 +22,7 @@ Partial Class FrmDocumentPreview
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        DocumentViewer = New ObredexPreview.userObredexPreview()
+        DocumentViewer = New userTfonPreview()
         SuspendLayout()
         ' 
         ' DocumentViewer
@@ -47,5 +47,5 @@ Partial Class FrmDocumentPreview
         ResumeLayout(False)
     End Sub
 
-    Friend WithEvents DocumentViewer As ObredexPreview.userObredexPreview
+    Friend WithEvents DocumentViewer As userTfonPreview
 End Class

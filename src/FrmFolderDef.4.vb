@@ -1,9 +1,9 @@
 Imports DevExpress.XtraTreeList.Nodes
 Imports System.Data.SqlClient
 Imports DevExpress.XtraEditors.Controls
-Imports TfonCommon.Tfon.Editors
-Imports TfonKaliteCommon
-Imports TfonKaliteCommon.Login
+Imports ObredexCommon.Obredex.Editors
+Imports ObredexKaliteCommon
+Imports ObredexKaliteCommon.Login
 
 Partial Public Class FrmFolderDef
     Inherits DevExpress.XtraEditors.XtraForm
@@ -97,7 +97,7 @@ Partial Public Class FrmFolderDef
                 ' when no node is focused.
                 If FolderId <= 0 Then
                     FormuTemizle()
-                    txtPath.Text = If(_Node Is Nothing, TfonKaliteCommon.Islemler.geceliRoot, _Node.GetValue(1).ToString)
+                    txtPath.Text = If(_Node Is Nothing, ObredexKaliteCommon.Islemler.geceliRoot, _Node.GetValue(1).ToString)
                     txtName.Text = If(_Node Is Nothing, "", _Node.GetValue(0).ToString)
                 Else
                     BaglantiAc()
@@ -105,17 +105,17 @@ Partial Public Class FrmFolderDef
                     Komut.Connection = Baglan
                     ' The database name is placed in the text, and the folder id goes in as a
                     ' parameter.
-                    Komut.CommandText = String.Format("SELECT * FROM {0}..TFOLDER WHERE FOLID = @FOLID", TfonCommon.Islemler.SirketName)
+                    Komut.CommandText = String.Format("SELECT * FROM {0}..TFOLDER WHERE FOLID = @FOLID", ObredexCommon.Islemler.SirketName)
                     Komut.Parameters.AddWithValue("@FOLID", FolderId)
                     Dim DRD As SqlDataReader = Komut.ExecuteReader
                     If DRD.Read Then
                         txtFolderName.Text = DRD("FOLNAME").ToString.Trim
                         txtId.Text = FolderId
-                        Dim Path As String = If(_Node Is Nothing, TfonKaliteCommon.Islemler.geceliRoot, _Node.GetValue(1).ToString)
+                        Dim Path As String = If(_Node Is Nothing, ObredexKaliteCommon.Islemler.geceliRoot, _Node.GetValue(1).ToString)
                         ' The node path ends with this folder, so its parent is shown. A root path
                         ' falls back to the configured root.
                         Dim Dir As IO.DirectoryInfo = IO.Directory.GetParent(Path)
-                        txtPath.Text = If(Dir Is Nothing, TfonKaliteCommon.Islemler.geceliRoot, Dir.FullName)
+                        txtPath.Text = If(Dir Is Nothing, ObredexKaliteCommon.Islemler.geceliRoot, Dir.FullName)
                         txtOA1.Text = DRD("FOLPRIVATE1").ToString.Trim
                         txtOA2.Text = DRD("FOLPRIVATE2").ToString.Trim
                         txtOA3.Text = DRD("FOLPRIVATE3").ToString.Trim
@@ -145,7 +145,7 @@ Partial Public Class FrmFolderDef
                         DRD.Close()
                         Komut.Parameters.Clear()
                         ' ISNULL turns missing rights into 0, so every grid cell holds a value.
-                        Komut.CommandText = String.Format("SELECT FOLYETKULKOD, ISNULL(FOLYETOKUMA, 0) AS FOLYETOKUMA, ISNULL(FOLYETYAZMA, 0) AS FOLYETYAZMA, ISNULL(FOLYETSILME, 0) AS FOLYETSILME, ISNULL(FOLYETGORUNTULE, 0) AS FOLYETGORUNTULE, ISNULL(FOLYETONAYGONDER, 0) AS FOLYETONAYGONDER, ISNULL(FOLYETONAY, 0) AS FOLYETONAY, ISNULL(FOLYETARSIV, 0) AS FOLYETARSIV FROM {0}..TFOLYET WHERE FOLYETFOLID = @FOLID", TfonCommon.Islemler.SirketName)
+                        Komut.CommandText = String.Format("SELECT FOLYETKULKOD, ISNULL(FOLYETOKUMA, 0) AS FOLYETOKUMA, ISNULL(FOLYETYAZMA, 0) AS FOLYETYAZMA, ISNULL(FOLYETSILME, 0) AS FOLYETSILME, ISNULL(FOLYETGORUNTULE, 0) AS FOLYETGORUNTULE, ISNULL(FOLYETONAYGONDER, 0) AS FOLYETONAYGONDER, ISNULL(FOLYETONAY, 0) AS FOLYETONAY, ISNULL(FOLYETARSIV, 0) AS FOLYETARSIV FROM {0}..TFOLYET WHERE FOLYETFOLID = @FOLID", ObredexCommon.Islemler.SirketName)
                         Komut.Parameters.AddWithValue("@FOLID", FolderId)
 
                         ' Only the rows are cleared, so the grid keeps its columns and binding.
@@ -153,7 +153,7 @@ Partial Public Class FrmFolderDef
                         Dim da As New SqlDataAdapter(Komut)
                         da.Fill(Dt)
 
-                        Dim InheritanceService As New KlasorYetkiMiras(Baglan.ConnectionString, TfonCommon.Islemler.SirketName)
+                        Dim InheritanceService As New KlasorYetkiMiras(Baglan.ConnectionString, ObredexCommon.Islemler.SirketName)
                         ' This is equal to FolderId when the folder has its own rights and 0 when
                         ' no folder up the chain defines any. Any other value is shown as
                         ' inherited.
@@ -196,7 +196,7 @@ Partial Public Class FrmFolderDef
     Public Sub YeniKlasor()
         Try
             FormuTemizle()
-            txtPath.Text = If(_Node Is Nothing, TfonKaliteCommon.Islemler.geceliRoot, _Node.GetValue(1).ToString)
+            txtPath.Text = If(_Node Is Nothing, ObredexKaliteCommon.Islemler.geceliRoot, _Node.GetValue(1).ToString)
             txtFolderName.Focus()
 
         Catch ex As Exception
@@ -250,7 +250,7 @@ Partial Public Class FrmFolderDef
             ' Only a saved folder with a numeric id above 0 can take over its parent's rights.
             If Not Integer.TryParse(txtId.Text, FolId) OrElse FolId <= 0 Then Exit Sub
 
-            Dim InheritanceService As New KlasorYetkiMiras(Baglan.ConnectionString, TfonCommon.Islemler.SirketName)
+            Dim InheritanceService As New KlasorYetkiMiras(Baglan.ConnectionString, ObredexCommon.Islemler.SirketName)
             Dim ParentId = InheritanceService.ParentId(FolId)
             If ParentId <= 0 Then Exit Sub
 
@@ -277,7 +277,7 @@ Partial Public Class FrmFolderDef
 
             End If
 
-            Dim Frm As New FrmAktiviteList(TfonKaliteCommon.Tfon.Doc.Enums.Modul.Dosya, CInt(txtId.Text.Trim), "")
+            Dim Frm As New FrmAktiviteList(ObredexKaliteCommon.Obredex.Doc.Enums.Modul.Dosya, CInt(txtId.Text.Trim), "")
             Frm.ShowDialog()
         Catch ex As Exception
             Msg.Hata(ex)

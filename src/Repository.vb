@@ -8,7 +8,7 @@ Public Class Repository
         ''' This runs again for every instance. Field initializers run before the constructor body,
         ''' so AktDt is already filled when the loop reads it.
         ''' </summary>
-        Dim AktDt As DataTable = (New TfonKaliteCommon.Tfon.Doc.Enums).AktiviteTypeData()
+        Dim AktDt As DataTable = (New ObredexKaliteCommon.Obredex.Doc.Enums).AktiviteTypeData()
         Private CId As New LookUpColumnInfo("id", "Id")
         Private CName As New LookUpColumnInfo("Name", "Name")
         Sub New()
@@ -38,7 +38,7 @@ Public Class Repository
     ''' </summary>
     Public Class AktivitelerLook
         Inherits LookUpEdit
-        Dim AktDt As DataTable = (New TfonKaliteCommon.Tfon.Doc.Enums).AktiviteTypeData()
+        Dim AktDt As DataTable = (New ObredexKaliteCommon.Obredex.Doc.Enums).AktiviteTypeData()
         Private CId As New LookUpColumnInfo("id", "Id")
         Private CName As New LookUpColumnInfo("Name", "Name")
         Sub New()

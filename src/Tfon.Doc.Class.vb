@@ -13,7 +13,7 @@ Public Class Program
 
     Public Sub FolderCreate()
         Try
-            My.Computer.FileSystem.CreateDirectory(TfonKaliteCommon.Islemler.geceliRoot)
+            My.Computer.FileSystem.CreateDirectory(ObredexKaliteCommon.Islemler.geceliRoot)
 
         Catch ex As Exception
 
