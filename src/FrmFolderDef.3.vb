@@ -296,6 +296,8 @@ Partial Public Class FrmFolderDef
             Msg.Mesaj(Msg.Saved, False)
 
             If _Node IsNot Nothing Then secilenKlasor(_Node)
+            ' A new folder's own node is focused, so its path box shows its parent, not the parent's.
+            If _Node IsNot Nothing AndAlso CInt(_Node.GetValue(2)) <> FolId Then TreeList1.FocusedNode = If(_Node.Nodes.Cast(Of TreeListNode)().FirstOrDefault(Function(n) CInt(n.GetValue(2)) = FolId), _Node)
             EskiKlasor(FolId)
             Return True
         Catch Ex As Exception

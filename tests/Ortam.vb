@@ -1,5 +1,5 @@
-' The test environment: the program's own start (Baslangic.Hazirla, with the settings of
-' SelviDor.Tests.dll.config), its main window, and an answerer for the modal dialogs that the
+' The test environment: the program's own start (Baslangic.Hazirla, with the tests' own stand-in
+' and folders in its settings), its main window, and an answerer for the modal dialogs that the
 ' forms open (message boxes, input boxes, the file dialog, the export dialog).
 Imports System.Reflection
 
@@ -11,6 +11,10 @@ Public Module Ortam
     ''' </summary>
     Public Function AnaMenu() As FrmAnaMenuTest
         If Not hazir Then
+            Dim ayarlar = Global.SelviDor.My.MySettings.Default
+            ayarlar("ConnectionString") = "Data Source=127.0.0.1,14339;Initial Catalog=SELVIDOR;User ID=sa;Password=sa;Pooling=false"
+            ayarlar("geceliRoot") = "/tmp/selvidor-tests/Dokumanlar"
+            ayarlar("LayoutPath") = "/tmp/selvidor-tests/Layout"
             Baslangic.Hazirla("ADMIN", "Yönetici")
             hazir = True
         End If

@@ -3,8 +3,8 @@
 # Starts PostgreSQL and the SQL Server stand-in first. Prints "N passed, N failed" at the end.
 set -uo pipefail
 cd "$(dirname "$0")/.."
-# The tests get their own stand-in (port 14331, tests/app.config) on a fresh PostgreSQL database.
-SQLSTUB_PGDB=selvidor_test bash stubs/SqlServer/start.sh 14331 || exit 1
+# The tests get their own stand-in (port 14339, tests/Ortam.vb) on a fresh PostgreSQL database.
+SQLSTUB_PGDB=selvidor_test bash stubs/SqlServer/start.sh 14339 || exit 1
 su postgres -c "psql -qc 'DROP DATABASE IF EXISTS selvidor_test WITH (FORCE)'" && su postgres -c "createdb -O $(id -un) selvidor_test" || exit 1
 rm -rf /tmp/selvidor-tests
 dotnet build tests/SelviDor.Tests.vbproj -nologo -v q || exit 1

@@ -143,7 +143,7 @@ Namespace DevExpress.XtraBars
         End Property
         Friend Sub Sync()
             For Each t In Links
-                t.Text = _caption.Replace("&&", "&")
+                t.Text = _caption
                 t.Enabled = _enabled
                 t.ToolTipText = _hint
                 t.Image = ImageOptions.Image

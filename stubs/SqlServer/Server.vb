@@ -11,20 +11,18 @@ Imports NpgsqlTypes
 Module Program
     Public PgConnString As String
     ' bit is boolean in PostgreSQL: 0/1 literals are assigned to it, compared with it and used as its ISNULL default.
-    Const InitSql = "UPDATE pg_cast SET castcontext='a' WHERE (castsource,casttarget) IN (('int4'::regtype,'bool'::regtype),('bool'::regtype,'int4'::regtype)) AND castcontext='e';
+    ' Made in each PostgreSQL database on first login (a test may drop and make its database anew).
+    Public Const InitSql = "BEGIN; SELECT pg_advisory_xact_lock(1433); UPDATE pg_cast SET castcontext='a' WHERE (castsource,casttarget) IN (('int4'::regtype,'bool'::regtype),('bool'::regtype,'int4'::regtype)) AND castcontext='e';
 CREATE OR REPLACE FUNCTION sqlisnull(anycompatible,anycompatible) RETURNS anycompatible LANGUAGE sql IMMUTABLE AS 'SELECT COALESCE($1,$2)';
 CREATE OR REPLACE FUNCTION sqlisnull(boolean,integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT COALESCE($1,$2<>0)';
 CREATE OR REPLACE FUNCTION sqlbiteq(boolean,integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1=($2<>0)';
 CREATE OR REPLACE FUNCTION sqlbitne(boolean,integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1<>($2<>0)';
 DO $$BEGIN CREATE OPERATOR = (LEFTARG=boolean,RIGHTARG=integer,FUNCTION=sqlbiteq,NEGATOR= <>);
-CREATE OPERATOR <> (LEFTARG=boolean,RIGHTARG=integer,FUNCTION=sqlbitne,NEGATOR= =); EXCEPTION WHEN duplicate_function THEN NULL; END$$;"
+CREATE OPERATOR <> (LEFTARG=boolean,RIGHTARG=integer,FUNCTION=sqlbitne,NEGATOR= =); EXCEPTION WHEN duplicate_function THEN NULL; END$$; COMMIT;"
 
     Sub Main(args As String())
         Dim port = If(args.Length > 0, CInt(args(0)), 14330)
-        PgConnString = $"Host=/var/run/postgresql;Database={If(Environment.GetEnvironmentVariable("SQLSTUB_PGDB"), "selvidor")};Username={Environment.UserName};Pooling=false"
-        Using c As New NpgsqlConnection(PgConnString), cmd As New NpgsqlCommand(InitSql, c)
-            c.Open() : cmd.ExecuteNonQuery()
-        End Using
+        PgConnString = $"Host=/var/run/postgresql;Database={If(Environment.GetEnvironmentVariable("SQLSTUB_PGDB"), "selvidor")};Username={Environment.UserName};Pooling=false;Include Error Detail=true"
         Dim listener As New TcpListener(IPAddress.Loopback, port) : listener.Start()
         Console.WriteLine($"SQL Server stand-in listening on 127.0.0.1:{port}")
         Do
@@ -143,7 +141,9 @@ Partial Class Session : Implements IDisposable
         Dim db = If(dbLen > 0, Encoding.Unicode.GetString(m, dbOff, dbLen * 2), "master")
         Try
             pg = New NpgsqlConnection(PgConnString) : pg.Open()
-            Exec($"SET search_path TO {Schema(db)}, public")
+            If CBool(Scalar("SELECT to_regprocedure('sqlbitne(boolean,integer)') IS NULL OR EXISTS(SELECT 1 FROM pg_cast WHERE castsource='int4'::regtype AND casttarget='bool'::regtype AND castcontext='e')", New List(Of NpgsqlParameter))) Then Exec(InitSql)
+            Dim tz = TimeZoneInfo.Local.Id ' GETDATE() is the stand-in's local time, as DateTime.Now is the client's
+            Exec($"SET search_path TO {Schema(db)}, public" & If(tz.Contains("/") OrElse tz = "UTC", $"; SET TimeZone TO '{tz}'", ""))
         Catch ex As Exception
             Fail(New SqlError(4060, $"Cannot open database ""{db}"" requested by the login. The login failed. ({ex.Message})")) : Done(&HFD, 2, 0, 0) : Return
         End Try
@@ -264,7 +264,7 @@ Partial Class Session : Implements IDisposable
             map.TryGetValue(pe.SqlState, num)
             Dim cv = RegularExpressions.Regex.Match(msg, "type (\w+): ""(.*)""$")
             If num = 245 AndAlso cv.Success Then msg = $"Conversion failed when converting the nvarchar value '{cv.Groups(2).Value}' to data type {If(cv.Groups(1).Value = "integer", "int", cv.Groups(1).Value)}."
-            If num = 2627 Then msg = $"Violation of {If(pe.ConstraintName?.EndsWith("_pkey"), "PRIMARY KEY", "UNIQUE KEY")} constraint '{pe.ConstraintName}'. Cannot insert duplicate key in object 'dbo.{pe.TableName?.ToUpperInvariant()}'. {pe.Detail}"
+            If num = 2627 Then msg = $"Violation of {If(pe.ConstraintName?.EndsWith("_pkey"), "PRIMARY KEY", "UNIQUE KEY")} constraint '{pe.ConstraintName}'. Cannot insert duplicate key in object 'dbo.{pe.TableName?.ToUpperInvariant()}'. The duplicate key value is {RegularExpressions.Regex.Match(If(pe.Detail, ""), "=(\(.*\))").Groups(1).Value}."
             If num = 515 Then msg = $"Cannot insert the value NULL into column '{pe.ColumnName?.ToUpperInvariant()}', table '{pe.SchemaName}.dbo.{pe.TableName?.ToUpperInvariant()}'; column does not allow nulls. INSERT fails."
             If num = 208 Then msg = msg.Replace("relation ", "Invalid object name ")
             If num = 0 Then num = 50000

@@ -225,7 +225,9 @@ Partial Class Session
         Dim i = t.Count - 1
         While i >= 0
             Dim x = t(i), nx = If(i + 1 < t.Count, t(i + 1), ""), pv = If(i > 0, t(i - 1), "")
-            If nx = "(" AndAlso Kw(x, "ISNULL", "LEN") Then
+            If nx = "(" AndAlso Kw(x, "COUNT") AndAlso pv <> "." Then
+                Dim e = Close(t, i + 1) : t(i) = "CAST(COUNT(" & String.Join(" ", t.GetRange(i + 2, e - i - 2)) & ") AS int)" : t.RemoveRange(i + 1, e - i)
+            ElseIf nx = "(" AndAlso Kw(x, "ISNULL", "LEN") Then
                 t(i) = If(Kw(x, "LEN"), "length", "sqlisnull")
             ElseIf nx = "(" AndAlso Kw(x, "GETDATE", "SYSDATETIME", "SCOPE_IDENTITY") AndAlso t(i + 2) = ")" Then
                 t(i) = If(Kw(x, "SCOPE_IDENTITY"), "lastval()", "CAST(clock_timestamp() AS timestamp(3))") : t.RemoveRange(i + 1, 2)
