@@ -144,10 +144,10 @@ Partial Public Class FrmDocument
     End Function
 
     Private Function FindExplorerFolder(node As TreeListNode, folderId As Integer) As TreeListNode
-        ' Documents share their folder's id in column 2, so only untagged nodes may match.
-        If node.Tag Is Nothing AndAlso ParseIntDeger(node.GetValue(2).ToString, 0) = folderId Then Return node
+        ' Documents share their folder's id in column 2, so only nodes without a DataRow may match.
+        If Not TypeOf node.Tag Is DataRow AndAlso ParseIntDeger(node.GetValue(2).ToString, 0) = folderId Then Return node
         For Each child As TreeListNode In node.Nodes
-            If child.Tag IsNot Nothing Then Continue For
+            If TypeOf child.Tag Is DataRow Then Continue For
             Dim result = FindExplorerFolderCore(child, folderId)
             If result IsNot Nothing Then Return result
         Next
@@ -159,7 +159,7 @@ Partial Public Class FrmDocument
     Private Function FindExplorerFolderCore(node As TreeListNode, folderId As Integer) As TreeListNode
         If ParseIntDeger(node.GetValue(2).ToString, 0) = folderId Then Return node
         For Each child As TreeListNode In node.Nodes
-            If child.Tag IsNot Nothing Then Continue For
+            If TypeOf child.Tag Is DataRow Then Continue For
             Dim result = FindExplorerFolderCore(child, folderId)
             If result IsNot Nothing Then Return result
         Next
@@ -305,6 +305,13 @@ Partial Public Class FrmDocument
         Dim versions = Trace.Versions(folder, False)
         If versions.Rows.Count = 0 Then Return
         Dim row = versions.Rows(0)
+        ' The documents that may be linked: the other readable documents of the catalogue.
+        Dim targets As New DataTable
+        targets.Columns.Add("FAMILYID", GetType(Integer)) : targets.Columns.Add("DISPLAY", GetType(String))
+        For Each target As DataRow In DokumanIzlenebilirlik.Catalogue(Trace.Versions(0, True), 0).Rows
+            If CInt(target("FAMILYID")) <> folder Then targets.Rows.Add(target("FAMILYID"), target("DOCCODE").ToString & " — " & target("DOCCAPTION").ToString)
+        Next
+        lookLinkDocument.Properties.DataSource = targets
         txtDocumentCode.Text = row("DOCCODE").ToString
         txtDocumentType.Text = row("DOCTYPE").ToString
         txtDocumentDepartment.Text = row("DEPARTMENT").ToString

@@ -232,6 +232,8 @@ Partial Public Class FrmDocument
             AktiviteleriYukle()
         ElseIf TabPane1.SelectedPage Is TabNavigationPage3 Then
             OncekiSurumleriYukle()
+        ElseIf TabPane1.SelectedPage Is TabNavigationPage2 Then
+            LoadLinkedDocuments()
         ElseIf TabPane1.SelectedPage Is TabDocumentDistribution Then
             LoadDistribution()
         ElseIf TabPane1.SelectedPage Is TabDocumentIdentity OrElse TabPane1.SelectedPage Is TabDocumentReview Then

@@ -1554,12 +1554,13 @@ Partial Class FrmDocument
         Me.TabPane1.Controls.Add(Me.TabDocumentReview)
         Me.TabPane1.Controls.Add(Me.TabDocumentDistribution)
         Me.TabPane1.Controls.Add(Me.TabDocumentIdentity)
+        Me.TabPane1.Controls.Add(Me.TabNavigationPage2)
         Me.TabPane1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TabPane1.Location = New System.Drawing.Point(5, 43)
         Me.TabPane1.Margin = New System.Windows.Forms.Padding(1)
         Me.TabPane1.Name = "TabPane1"
         Me.TabPane1.PageProperties.ShowMode = DevExpress.XtraBars.Navigation.ItemShowMode.ImageAndText
-        Me.TabPane1.Pages.AddRange(New DevExpress.XtraBars.Navigation.NavigationPageBase() {Me.TabNavigationPage1, Me.TabNavigationPage3, Me.TabNavigationPage5, Me.TabDocumentIdentity, Me.TabDocumentDistribution, Me.TabDocumentReview})
+        Me.TabPane1.Pages.AddRange(New DevExpress.XtraBars.Navigation.NavigationPageBase() {Me.TabNavigationPage1, Me.TabNavigationPage3, Me.TabNavigationPage5, Me.TabDocumentIdentity, Me.TabNavigationPage2, Me.TabDocumentDistribution, Me.TabDocumentReview})
         Me.TabPane1.RegularSize = New System.Drawing.Size(1276, 341)
         Me.TabPane1.SelectedPage = Me.TabNavigationPage1
         Me.TabPane1.Size = New System.Drawing.Size(1276, 341)

@@ -224,6 +224,12 @@ Namespace DevExpress.XtraLayout
             c = New Rectangle(c.X + pad.Left, c.Y + pad.Top, Math.Max(0, c.Width - pad.Left - pad.Right), Math.Max(0, c.Height - pad.Top - pad.Bottom))
             Dim design = Extent(g)
             Dim sx = c.Width / design.Width, sy = Math.Max(1.0, c.Height / design.Height)
+            ' Captions the designer measured narrower than this font draws them widen every
+            ' caption of the group alike, so that its controls stay aligned.
+            Dim extra = 0
+            For Each it In g.Items.OfType(Of LayoutControlItem)()
+                If it.TextVisible AndAlso it.Text <> "" AndAlso it.TextSize.Width > 0 AndAlso it.TextLocation <> Global.DevExpress.Utils.Locations.Top AndAlso it.TextLocation <> Global.DevExpress.Utils.Locations.Bottom Then extra = Math.Max(extra, TextRenderer.MeasureText(it.Text, If(it.Caption?.Font, Font)).Width - it.TextSize.Width)
+            Next
             For Each i In g.Items
                 If i.Visibility = Utils.LayoutVisibility.Never OrElse HiddenItems.Contains(i) Then Hide(i) : Continue For
                 Dim x1 = c.X + CInt(i.Location.X * sx), x2 = c.X + CInt((i.Location.X + i.Size.Width) * sx)
@@ -232,13 +238,13 @@ Namespace DevExpress.XtraLayout
                 If TypeOf i Is LayoutControlGroup Then
                     PlaceGroup(DirectCast(i, LayoutControlGroup), cell, False)
                 ElseIf TypeOf i Is LayoutControlItem Then
-                    PlaceItem(DirectCast(i, LayoutControlItem), cell)
+                    PlaceItem(DirectCast(i, LayoutControlItem), cell, extra)
                 End If
                 i.OwnerControl = Me
             Next
         End Sub
 
-        Private Sub PlaceItem(it As LayoutControlItem, cell As Rectangle)
+        Private Sub PlaceItem(it As LayoutControlItem, cell As Rectangle, extra As Integer)
             Dim pad = PaddingOf(it)
             Dim r = New Rectangle(cell.X + pad.Left, cell.Y + pad.Top, Math.Max(0, cell.Width - pad.Left - pad.Right), Math.Max(0, cell.Height - pad.Top - pad.Bottom))
             Dim ctl = it.Control
@@ -259,7 +265,7 @@ Namespace DevExpress.XtraLayout
                     it.Caption.TextAlign = ContentAlignment.BottomLeft
                     cr = New Rectangle(r.X, r.Y + th, r.Width, Math.Max(0, r.Height - th))
                 Else
-                    Dim tw = If(it.TextSize.Width > 0, it.TextSize.Width, TextRenderer.MeasureText(it.Text, it.Caption.Font).Width) + 4
+                    Dim tw = If(it.TextSize.Width > 0, it.TextSize.Width + extra, TextRenderer.MeasureText(it.Text, it.Caption.Font).Width) + 4
                     tw = Math.Min(tw, r.Width \ 2)
                     Dim lh = If(ctl IsNot Nothing AndAlso it.DesignHeight > 30, it.Caption.Font.Height + 6, If(ctl Is Nothing, r.Height, Math.Min(r.Height, Math.Max(it.DesignHeight, 20))))
                     it.Caption.Bounds = New Rectangle(r.X, r.Y, tw, lh)
