@@ -111,7 +111,7 @@ Partial Public Class FrmDocument
                     If Not File.Exists(dosyaYolu) Then
                         Throw New FileNotFoundException("Bağlı dokümanın dosyası bulunamadı.")
                     End If
-                    Process.Start(New ProcessStartInfo(dosyaYolu) With {.UseShellExecute = True})
+                    Process.Start(New ProcessStartInfo("xdg-open", """" & dosyaYolu & """") With {.UseShellExecute = True})
                     ' The view is recorded only after the file was found and started.
                     Trace.RecordView(CInt(row("FAMILYID")), row("REVNO").ToString())
                 End Using

@@ -590,8 +590,8 @@ Partial Public Class FrmDocument
                 Exit Sub
             End If
 
-            ' Shell execute opens the file with its associated application.
-            Process.Start(New ProcessStartInfo(dosyaYolu) With {.UseShellExecute = True})
+            ' The desktop's xdg-open opens the file with its associated application.
+            Process.Start(New ProcessStartInfo("xdg-open", """" & dosyaYolu & """") With {.UseShellExecute = True})
 
             ' A view is recorded only after the file was started. None is recorded while a newly
             ' chosen, unsaved file is on the form.

@@ -29,7 +29,7 @@ Partial Public Class FrmDocument
                 Exit Sub
             End If
 
-            Process.Start(New ProcessStartInfo(dosyaYolu) With {
+            Process.Start(New ProcessStartInfo("xdg-open", """" & dosyaYolu & """") With {
                 .UseShellExecute = True
             })
 

@@ -435,6 +435,8 @@ Partial Public Class FrmFolderDef
             ' There is at most one row per user code. Adding a user that is already listed
             ' overwrites that user's flags instead of adding a second row.
             For i As Integer = 0 To Dt.Rows.Count - 1
+                ' A row removed with the grid's delete button stays in Dt, marked deleted, until saved.
+                If Dt(i).RowState = DataRowState.Deleted Then Continue For
                 If kullanici = Dt(i).Item("FOLYETKULKOD").ToString.Trim Then
                     Dt(i).Item("FOLYETOKUMA") = ceOkuma.Checked
                     Dt(i).Item("FOLYETYAZMA") = ceYazma.Checked

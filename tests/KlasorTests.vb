@@ -32,10 +32,13 @@ Public Class KlasorTests
         Return CInt(Komut("SELECT MAX(FOLID) ID FROM SIRKET..TFOLDER WHERE FOLNAME=@N", "@N", name).Rows(0)(0))
     End Function
 
-    Friend Shared Sub Yetki(form As FrmFolderDef, user As String, read As Boolean, write As Boolean)
+    Friend Shared Sub Yetki(form As FrmFolderDef, user As String, read As Boolean, write As Boolean, Optional others As Boolean = False)
         form.txtKullanici.EditValue = user
         form.ceOkuma.Checked = read
         form.ceYazma.Checked = write
+        For Each box In {form.ceSilme, form.ceGoruntuleme, form.ceOnayaGonder, form.ceOnayla, form.ceArsiv}
+            box.Checked = others
+        Next
         form.BtnKullEkle.PerformClick()
     End Sub
 
@@ -182,6 +185,10 @@ Public Class KlasorTests
             tablo.GetType().GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tablo, {New DataGridViewCellEventArgs(kolon.Index, 0)})
             Pompala()
             Assert.Equal(0, form.GridView1.DataRowCount)
+            diyalog.Tamam()
+            Yetki(form, "ADMIN", True, False)
+            Assert.Equal(1, form.GridView1.DataRowCount)
+            Assert.DoesNotContain(diyalog.Gorulen, Function(t) t.Contains("Deleted row"))
             ' F7: "Kapat" closes the form.
             form.btnVazgec.PerformClick()
             Pompala()

@@ -122,7 +122,17 @@ Public Class Diyaloglar
             If Not f.Modal OrElse Not f.Visible OrElse islenen.Contains(f) Then Continue For
             islenen.Add(f)
             Gorulen.Add(f.Text & ": " & String.Join(" ", Kontroller(f).OfType(Of Label)().Select(Function(l) l.Text)) & Metin(f))
-            If cevaplar.Count > 0 Then cevaplar.Dequeue()(f) Else f.DialogResult = DialogResult.OK
+            ' The answer runs from the dialog's own message loop, so that the dialogs it opens in
+            ' turn are answered by later ticks.
+            Dim cevap = If(cevaplar.Count > 0, cevaplar.Dequeue(), Sub(d As Form) d.DialogResult = DialogResult.OK)
+            f.BeginInvoke(New MethodInvoker(Sub()
+                                                Try
+                                                    cevap(f)
+                                                Catch ex As Exception
+                                                    Gorulen.Add("Cevaplanamadı: " & ex.Message)
+                                                    f.DialogResult = DialogResult.Cancel
+                                                End Try
+                                            End Sub))
         Next
     End Sub
 
@@ -138,7 +148,13 @@ Public Class Diyaloglar
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Kontroller(c)))
     End Function
 
+    ''' <summary>
+    ''' Closes what the test left open, so that a failed test doesn't block the next one.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+            If f.Modal Then f.DialogResult = DialogResult.Cancel Else f.Close()
+        Next
         zamanlayici.Dispose()
     End Sub
 End Class

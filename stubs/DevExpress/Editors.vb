@@ -40,11 +40,14 @@ Namespace DevExpress.XtraEditors
     Public NotInheritable Class XtraInputBox
         Public Shared Function Show(prompt As String, title As String, defaultResponse As String) As String
             Using f As New Form With {.Text = title, .FormBorderStyle = FormBorderStyle.FixedDialog, .MinimizeBox = False, .MaximizeBox = False,
-                                      .StartPosition = FormStartPosition.CenterParent, .ClientSize = New Size(360, 110), .ShowInTaskbar = False}
-                Dim lbl As New Label With {.Text = prompt, .Location = New Point(10, 10), .Size = New Size(340, 20)}
-                Dim tb As New TextBox With {.Text = defaultResponse, .Location = New Point(10, 34), .Width = 340}
-                Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(194, 72)}
-                Dim cancel As New Button With {.Text = "İptal", .DialogResult = DialogResult.Cancel, .Location = New Point(275, 72)}
+                                      .StartPosition = FormStartPosition.CenterParent, .ShowInTaskbar = False}
+                ' A long prompt wraps over as many lines as it needs above the text box.
+                Dim h = TextRenderer.MeasureText(If(prompt, ""), f.Font, New Size(400, 0), TextFormatFlags.WordBreak).Height
+                Dim lbl As New Label With {.Text = prompt, .Location = New Point(10, 10), .Size = New Size(400, Math.Max(20, h + 4))}
+                Dim tb As New TextBox With {.Text = defaultResponse, .Location = New Point(10, lbl.Bottom + 4), .Width = 400}
+                Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(254, tb.Bottom + 14)}
+                Dim cancel As New Button With {.Text = "İptal", .DialogResult = DialogResult.Cancel, .Location = New Point(335, tb.Bottom + 14)}
+                f.ClientSize = New Size(420, ok.Bottom + 12)
                 f.Controls.AddRange(New Control() {lbl, tb, ok, cancel})
                 f.AcceptButton = ok : f.CancelButton = cancel
                 Return If(f.ShowDialog() = DialogResult.OK, tb.Text, Nothing)

@@ -453,6 +453,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler g.Grid.CurrentCellDirtyStateChanged, AddressOf OnDirty
             AddHandler g.Grid.RowPostPaint, AddressOf OnRowPostPaint
             AddHandler g.Grid.ColumnWidthChanged, AddressOf OnWidthChanged
+            AddHandler g.Binding.ListChanged, AddressOf OnListChanged
+            AddHandler g.Grid.CellPainting, AddressOf OnCellPainting
             Rebuild()
         End Sub
         Friend Sub Detach()
@@ -462,6 +464,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RemoveHandler _grid.Grid.CurrentCellDirtyStateChanged, AddressOf OnDirty
             RemoveHandler _grid.Grid.RowPostPaint, AddressOf OnRowPostPaint
             RemoveHandler _grid.Grid.ColumnWidthChanged, AddressOf OnWidthChanged
+            RemoveHandler _grid.Binding.ListChanged, AddressOf OnListChanged
+            RemoveHandler _grid.Grid.CellPainting, AddressOf OnCellPainting
             _grid = Nothing
         End Sub
         Friend Sub RaiseDoubleClick(e As EventArgs)
@@ -504,6 +508,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Try
             _lastRow = FocusedRowHandle
             RaiseEvent FocusedRowObjectChanged(Me, New FocusedRowObjectChangedEventArgs(_lastRow, GetRow(_lastRow)))
+        End Sub
+
+        ''' <summary>A field added to (or removed from) the bound table after binding reaches its column.</summary>
+        Private Sub OnListChanged(sender As Object, e As ListChangedEventArgs)
+            If e.ListChangedType = ListChangedType.PropertyDescriptorAdded OrElse e.ListChangedType = ListChangedType.PropertyDescriptorDeleted OrElse
+               e.ListChangedType = ListChangedType.PropertyDescriptorChanged Then Rebuild()
         End Sub
 
         Friend Sub ColumnChanged(c As GridColumn, structural As Boolean)
@@ -639,6 +649,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 e.Value = c.DisplayFormat.Format(e.Value) : e.FormattingApplied = True
             ElseIf TypeOf Dgv.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn AndAlso (e.Value Is Nothing OrElse e.Value Is DBNull.Value) Then
                 e.Value = False : e.FormattingApplied = True
+            ElseIf TypeOf Dgv.Columns(e.ColumnIndex) Is DataGridViewTextBoxColumn AndAlso TypeOf e.Value Is Date Then
+                e.Value = DirectCast(e.Value, Date).ToString("d") : e.FormattingApplied = True
             ElseIf TypeOf Dgv.Columns(e.ColumnIndex) Is DataGridViewTextBoxColumn AndAlso TypeOf e.Value Is Image Then
                 e.Value = "" : e.FormattingApplied = True
             End If
@@ -667,6 +679,22 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Sub OnDirty(sender As Object, e As EventArgs)
             If Dgv.IsCurrentCellDirty AndAlso TypeOf Dgv.CurrentCell Is DataGridViewCheckBoxCell Then Dgv.CommitEdit(DataGridViewDataErrorContexts.Commit)
+        End Sub
+
+        ''' <summary>With a description line, a picture cell draws its picture above the line only.</summary>
+        Private Sub OnCellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs)
+            Dim ph = PreviewHeight()
+            If ph = 0 OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf Dgv.Columns(e.ColumnIndex) Is DataGridViewImageColumn Then Return
+            e.Paint(e.CellBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
+            Dim img = TryCast(e.FormattedValue, Image)
+            If img Is Nothing Then img = TryCast(e.Value, Image)
+            Dim area = New Rectangle(e.CellBounds.X + 1, e.CellBounds.Y + 1, e.CellBounds.Width - 2, e.CellBounds.Height - ph - 2)
+            If img IsNot Nothing AndAlso area.Width > 0 AndAlso area.Height > 0 AndAlso img.Width > 0 AndAlso img.Height > 0 Then
+                Dim k = Math.Min(area.Width / img.Width, area.Height / img.Height)
+                Dim w = CInt(img.Width * k), h = CInt(img.Height * k)
+                e.Graphics.DrawImage(img, area.X + (area.Width - w) \ 2, area.Y + (area.Height - h) \ 2, w, h)
+            End If
+            e.Handled = True
         End Sub
 
         Private Sub OnRowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs)
