@@ -265,7 +265,7 @@ Public Class DokumanTests
             BaslikDugmesi(form, "Aç")
             Assert.Equal(2, Aktiviteler(docId).Where(Function(a) a = "4DOC_VIEW").Count())
             ' The desktop's association got the stored file (tests/run.sh sets it up).
-            Assert.EndsWith(docId & "_0001.pdf", File.ReadAllLines("/tmp/selvidor-tests/opened.txt").Last())
+            Assert.EndsWith(docId & "_0001.pdf", Acilan())
             ' D9: the preview shows the PDF's page as a picture, and records a view.
             BaslikDugmesi(form, "Önizleme")
             Pompala(500)

@@ -35,6 +35,19 @@ Public Module Ortam
         Loop While Date.Now < bitis
     End Sub
 
+    ''' <summary>
+    ''' The last file that the desktop's association was handed (tests/run.sh sets it up); xdg-open
+    ''' runs on its own, so it is waited for.
+    ''' </summary>
+    Public Function Acilan() As String
+        Dim yol = "/tmp/selvidor-tests/opened.txt"
+        For deneme = 1 To 50
+            If File.Exists(yol) Then Return File.ReadAllLines(yol).Last()
+            Pompala(100)
+        Next
+        Return ""
+    End Function
+
     Public Function Komut(sql As String, ParamArray values() As Object) As DataTable
         Using connection As New SqlConnection(ObredexCommon.Islemler.Command.Connection.ConnectionString), command As New SqlCommand(sql.Replace("SIRKET..", ObredexCommon.Islemler.SirketName & ".."), connection)
             For index = 0 To values.Length - 1 Step 2 : command.Parameters.AddWithValue(CStr(values(index)), values(index + 1)) : Next
