@@ -139,11 +139,6 @@ Namespace DevExpress.XtraBars.Docking
             AddHandler t.Click, Sub() RaiseEvent CustomButtonClick(Me, New Docking2010.ButtonEventArgs(b))
             header.Items.Add(t)
         End Sub
-        ''' <summary>Raises CustomButtonClick for the header button with this caption, as a click does.</summary>
-        Public Sub PerformButtonClick(caption As String)
-            Dim b = CustomHeaderButtons.FirstOrDefault(Function(x) x.Properties.Caption = caption)
-            If b IsNot Nothing Then RaiseEvent CustomButtonClick(Me, New Docking2010.ButtonEventArgs(b))
-        End Sub
     End Class
 
     Public Class HeaderButtons
