@@ -248,6 +248,7 @@ Partial Public Class FrmDocument
             Dim data = Trace.Versions(0, True)
             EnrichVersions(data)
             Dim view = DokumanIzlenebilirlik.Catalogue(data, catalogueMode)
+            linkCatalogue = view
             ' Clone copies the schema without rows, so ImportRow below fills a table with
             ' identical columns.
             Dim filtered = view.Clone
@@ -305,10 +306,10 @@ Partial Public Class FrmDocument
         Dim versions = Trace.Versions(folder, False)
         If versions.Rows.Count = 0 Then Return
         Dim row = versions.Rows(0)
-        ' The documents that may be linked: the other readable documents of the catalogue.
+        ' The documents that may be linked: the other readable documents of the loaded catalogue.
         Dim targets As New DataTable
         targets.Columns.Add("FAMILYID", GetType(Integer)) : targets.Columns.Add("DISPLAY", GetType(String))
-        For Each target As DataRow In DokumanIzlenebilirlik.Catalogue(Trace.Versions(0, True), 0).Rows
+        For Each target As DataRow In If(linkCatalogue?.Rows, New DataTable().Rows)
             If CInt(target("FAMILYID")) <> folder Then targets.Rows.Add(target("FAMILYID"), target("DOCCODE").ToString & " — " & target("DOCCAPTION").ToString)
         Next
         lookLinkDocument.Properties.DataSource = targets

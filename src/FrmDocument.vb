@@ -26,6 +26,7 @@ Partial Public Class FrmDocument
     Private explorerDocumentCount As Integer
     Private traceStore As DokumanIzlenebilirlik
     Private catalogueMode As Integer
+    Private linkCatalogue As DataTable
 
     Private _Node As TreeListNode
 
