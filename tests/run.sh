@@ -14,7 +14,7 @@ printf '#!/bin/sh\necho "$1" >> /tmp/selvidor-tests/opened.txt\n' > $XDG_DATA_HO
 printf '[Desktop Entry]\nType=Application\nName=Kayit\nExec=%s/kayit.sh %%f\nMimeType=application/pdf;text/csv;\n' $XDG_DATA_HOME > $XDG_DATA_HOME/applications/selvidor-kayit.desktop
 xdg-mime default selvidor-kayit.desktop application/pdf text/csv
 dotnet build tests/SelviDor.Tests.vbproj -nologo -v q || exit 1
-runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+runner=$(dotnet nuget locals global-packages --list | sed "s/^global-packages: //")xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 xvfb=(); [ -z "${DISPLAY:-}" ] && xvfb=(xvfb-run -a -s "-screen 0 1600x1000x24")
 export MONO_IOMAP=all
 "${xvfb[@]}" mono "$runner" tests/bin/Debug/net48/SelviDor.Tests.dll -parallel none -xml /tmp/selvidor-tests.xml "$@" | tee /tmp/selvidor-tests.log
