@@ -82,19 +82,9 @@ Namespace DevExpress.XtraBars
 
     ''' <summary>Links of a bar, sub item or popup menu; each added link is shown at once.</summary>
     Public Class LinksInfo
-        Inherits ObjectModel.Collection(Of LinkPersistInfo)
-        Private ReadOnly added As Action(Of LinkPersistInfo)
+        Inherits DevExpress.Utils.NotifyingList(Of LinkPersistInfo)
         Friend Sub New(added As Action(Of LinkPersistInfo))
-            Me.added = added
-        End Sub
-        Public Sub AddRange(links As IEnumerable(Of LinkPersistInfo))
-            For Each l In links
-                Add(l)
-            Next
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, item As LinkPersistInfo)
-            MyBase.InsertItem(index, item)
-            added(item)
+            MyBase.New(added)
         End Sub
         ''' <summary>Adds the tool strip items of a link (a separator first when it begins a group).</summary>
         Friend Shared Sub AddLink(target As ToolStripItemCollection, l As LinkPersistInfo, inMenu As Boolean)
@@ -310,7 +300,10 @@ Namespace DevExpress.XtraBars
         Inherits Component
         Implements ISupportInitialize
         Private _form As Control
-        Public ReadOnly Property Bars As New BarList(Me)
+        Public ReadOnly Property Bars As New DevExpress.Utils.NotifyingList(Of Bar)(Sub(b)
+                                                                                       b.Manager = Me
+                                                                                       b.Place()
+                                                                                   End Sub)
         Public ReadOnly Property DockControls As New List(Of BarDockControl)
         Public ReadOnly Property Items As New List(Of BarItem)
         Public Property MaxItemId As Integer
@@ -346,21 +339,4 @@ Namespace DevExpress.XtraBars
         End Sub
     End Class
 
-    Public Class BarList
-        Inherits ObjectModel.Collection(Of Bar)
-        Private ReadOnly owner As BarManager
-        Friend Sub New(owner As BarManager)
-            Me.owner = owner
-        End Sub
-        Public Sub AddRange(bars As IEnumerable(Of Bar))
-            For Each b In bars
-                Add(b)
-            Next
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, item As Bar)
-            MyBase.InsertItem(index, item)
-            item.Manager = owner
-            item.Place()
-        End Sub
-    End Class
 End Namespace

@@ -80,7 +80,7 @@ Namespace DevExpress.XtraBars.Docking
         Private ReadOnly header As New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = Global.System.Windows.Forms.DockStyle.Top, .RenderMode = ToolStripRenderMode.System, .BackColor = SystemColors.GradientInactiveCaption}
         Private ReadOnly title As New ToolStripLabel With {.Font = New Font(SystemFonts.DefaultFont, FontStyle.Bold)}
         Private _dock As DockingStyle = DockingStyle.Float
-        Public ReadOnly Property CustomHeaderButtons As New HeaderButtons(Me)
+        Public ReadOnly Property CustomHeaderButtons As New DevExpress.Utils.NotifyingList(Of Docking2010.IButton)(AddressOf AddButton)
         Public ReadOnly Property ImageOptions As New ImageOptionsHolder
         Public Property ID As Guid
         Public Property FloatVertical As Boolean
@@ -138,23 +138,6 @@ Namespace DevExpress.XtraBars.Docking
             If img IsNot Nothing Then t.Image = img
             AddHandler t.Click, Sub() RaiseEvent CustomButtonClick(Me, New Docking2010.ButtonEventArgs(b))
             header.Items.Add(t)
-        End Sub
-    End Class
-
-    Public Class HeaderButtons
-        Inherits ObjectModel.Collection(Of Docking2010.IButton)
-        Private ReadOnly owner As DockPanel
-        Friend Sub New(owner As DockPanel)
-            Me.owner = owner
-        End Sub
-        Public Sub AddRange(buttons As IEnumerable(Of Docking2010.IButton))
-            For Each b In buttons
-                Add(b)
-            Next
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, item As Docking2010.IButton)
-            MyBase.InsertItem(index, item)
-            owner.AddButton(item)
         End Sub
     End Class
 

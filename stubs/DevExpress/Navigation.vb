@@ -70,7 +70,7 @@ Namespace DevExpress.XtraBars.Navigation
         Implements ISupportInitialize
         Private ReadOnly header As New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = DockStyle.Top, .RenderMode = ToolStripRenderMode.System}
         Private _selected As NavigationPageBase, initializing As Boolean
-        Public ReadOnly Property Pages As New PageList(Me)
+        Public ReadOnly Property Pages As New DevExpress.Utils.NotifyingList(Of NavigationPageBase)(AddressOf AddPage)
         Public ReadOnly Property PageProperties As New PageProperties
         Public Property RegularSize As Size
         Public Event SelectedPageChanged As SelectedPageChangedEventHandler
@@ -121,20 +121,4 @@ Namespace DevExpress.XtraBars.Navigation
         End Sub
     End Class
 
-    Public Class PageList
-        Inherits ObjectModel.Collection(Of NavigationPageBase)
-        Private ReadOnly owner As TabPane
-        Friend Sub New(owner As TabPane)
-            Me.owner = owner
-        End Sub
-        Public Sub AddRange(pages As IEnumerable(Of NavigationPageBase))
-            For Each p In pages
-                Add(p)
-            Next
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, item As NavigationPageBase)
-            MyBase.InsertItem(index, item)
-            owner.AddPage(item)
-        End Sub
-    End Class
 End Namespace

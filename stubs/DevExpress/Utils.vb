@@ -169,6 +169,24 @@ Namespace DevExpress.Utils
         End Sub
     End Class
 
+    ''' <summary>A list that hands each item added to its owner (bars, header buttons, pages, links).</summary>
+    Public Class NotifyingList(Of T)
+        Inherits ObjectModel.Collection(Of T)
+        Private ReadOnly added As Action(Of T)
+        Friend Sub New(added As Action(Of T))
+            Me.added = added
+        End Sub
+        Public Sub AddRange(items As IEnumerable(Of T))
+            For Each value In items
+                Add(value)
+            Next
+        End Sub
+        Protected Overrides Sub InsertItem(index As Integer, item As T)
+            MyBase.InsertItem(index, item)
+            added(item)
+        End Sub
+    End Class
+
     Public Class Images
         Inherits ObjectModel.Collection(Of Image)
         Private ReadOnly owner As ImageCollection
