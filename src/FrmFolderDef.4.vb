@@ -288,8 +288,11 @@ Partial Public Class FrmFolderDef
         Try
 
             If Msg.Sor(Msg.AskSave, False) = DialogResult.OK Then
-                ' The form is cleared for a new folder only when the save reports success.
+                ' The form is cleared for a new folder only when the save reports success. The next
+                ' folder goes where this one went, so the node selected before the save is focused again.
+                Dim UstNode As TreeListNode = _Node
                 If KlasorKaydet() Then
+                    If UstNode IsNot Nothing Then TreeList1.FocusedNode = UstNode
                     YeniKlasor()
                 End If
 

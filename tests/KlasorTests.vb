@@ -66,6 +66,22 @@ Public Class KlasorTests
             Assert.Equal(1, Komut("SELECT COUNT(*) FROM SIRKET..TDOCAKT WHERE DOCAKTMODUL=2 AND DOCAKTREFNO=@ID AND DOCAKTTIPI=1", "@ID", id).Rows(0)(0))
             ' F1: the tree lists the new directory under the root by its TFOLDER name.
             Assert.Equal(id.ToString(), Dugum(root, "F2 Kalite").GetValue(2))
+            ' "Kaydet & Yeni" starts the next folder under the same parent, not inside the one just saved.
+            Dim parent = Dugum(root, "F2 Kalite")
+            Sec(form, parent)
+            form.BarButtonItem6.PerformClick()
+            form.txtFolderName.Text = "F2 A"
+            diyalog.Tamam().Tamam()
+            form.btnKaydetYeni.PerformClick()
+            Pompala()
+            Assert.Equal(parent.GetValue(1), form.txtPath.Text)
+            form.txtFolderName.Text = "F2 B"
+            diyalog.Tamam().Tamam()
+            form.btnKaydet.PerformClick()
+            Pompala()
+            For Each name In {"F2 A", "F2 B"}
+                Assert.Equal(parent.GetValue(1), Komut("SELECT FOLPATH FROM SIRKET..TFOLDER WHERE FOLNAME=@N", "@N", name).Rows(0)(0))
+            Next
             menu.Close()
         End Using
     End Sub

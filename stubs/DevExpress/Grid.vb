@@ -65,6 +65,13 @@ Namespace DevExpress.XtraGrid
                                              _view?.RaiseDoubleClick(e)
                                          End Sub
             AddHandler Grid.Click, Sub(s, e) OnClick(e)
+            ' A click takes the keyboard through a real focus change: after a modal dialog Mono keeps the
+            ' grid as the form's active control but gives it no keys, and a click alone changes nothing.
+            AddHandler Grid.MouseDown, Sub(s, e)
+                                           If Grid.Focused OrElse FindForm() Is Nothing Then Return
+                                           FindForm().ActiveControl = Nothing
+                                           Grid.Focus()
+                                       End Sub
             AddHandler Grid.KeyDown, Sub(s, e) _view?.RaiseKeyDown(e)
             AddHandler Grid.DataError, Sub(s, e) e.ThrowException = False
         End Sub
