@@ -136,11 +136,15 @@ Public Class DokumanIzlenebilirlik
     Public Sub SaveInfo(family As Integer, revision As String, code As String, kind As String, department As String, owner As String, days As Integer)
         If String.IsNullOrWhiteSpace(code) Then Throw New ArgumentException("Doküman kodu zorunludur.")
         If days < 1 OrElse days > 3650 Then Throw New ArgumentException("Gözden geçirme periyodu 1–3650 gün olmalıdır.")
-        ' In the SET list, REVIEWDAYS still holds the old period. With NEXTREVIEW set and no
-        ' LASTREVIEW, the cycle start is NEXTREVIEW minus the old period. A 365-day cycle changed
-        ' to 180 days moves the date to start + 180. Families never published keep NULL.
-        Change(family, revision, "DOC_INFO", "Doküman kimliği güncellendi: " & code, "IF EXISTS(SELECT 1 FROM " & Table("TDOCINFO") & " WHERE DOCCODE=@CODE AND FAMILYID<>@ID) THROW 50001,'Dokuman kodu zaten kullaniliyor.',1; UPDATE " & Table("TDOCINFO") & " SET DOCCODE=@CODE,DOCTYPE=@TYPE,DEPARTMENT=@DEPT,OWNERKUL=@OWNER,REVIEWDAYS=@DAYS,NEXTREVIEW=CASE WHEN NEXTREVIEW IS NULL AND EXISTS(SELECT 1 FROM " & Table("TDOCVERSION") & " WHERE FAMILYID=@ID AND DOCSTATE=2) THEN DATEADD(day,@DAYS,GETDATE()) WHEN NEXTREVIEW IS NOT NULL THEN DATEADD(day,@DAYS,COALESCE(LASTREVIEW,DATEADD(day,-REVIEWDAYS,NEXTREVIEW))) ELSE NULL END WHERE FAMILYID=@ID",
- "@ID", family, "@CODE", code.Trim(), "@TYPE", kind.Trim(), "@DEPT", department.Trim(), "@OWNER", owner, "@DAYS", days)
+        ' New families are given 'DOC-' plus their id, so a code of that form that is not this
+        ' family's own and not yet in use is refused too.
+        Dim reserved = Text.RegularExpressions.Regex.IsMatch(code.Trim(), "^DOC-[1-9][0-9]*$", Text.RegularExpressions.RegexOptions.IgnoreCase) AndAlso Not code.Trim().Equals("DOC-" & family, StringComparison.OrdinalIgnoreCase)
+        ' In the SET list, REVIEWDAYS still holds the old period. With NEXTREVIEW set, the cycle
+        ' start is NEXTREVIEW minus the old period: the last review, or a later publish that
+        ' restarted the cycle. A 365-day cycle changed to 180 days moves the date to start + 180.
+        ' Families never published keep NULL.
+        Change(family, revision, "DOC_INFO", "Doküman kimliği güncellendi: " & code, "IF EXISTS(SELECT 1 FROM " & Table("TDOCINFO") & " WHERE DOCCODE=@CODE AND FAMILYID<>@ID) THROW 50001,'Dokuman kodu zaten kullaniliyor.',1; IF @RESERVED=1 THROW 50001,'DOC- ve numara bicimindeki kodlar yeni dokumanlara verilir.',1; UPDATE " & Table("TDOCINFO") & " SET DOCCODE=@CODE,DOCTYPE=@TYPE,DEPARTMENT=@DEPT,OWNERKUL=@OWNER,REVIEWDAYS=@DAYS,NEXTREVIEW=CASE WHEN NEXTREVIEW IS NULL AND EXISTS(SELECT 1 FROM " & Table("TDOCVERSION") & " WHERE FAMILYID=@ID AND DOCSTATE=2) THEN DATEADD(day,@DAYS,GETDATE()) WHEN NEXTREVIEW IS NOT NULL THEN DATEADD(day,@DAYS,DATEADD(day,-REVIEWDAYS,NEXTREVIEW)) ELSE NULL END WHERE FAMILYID=@ID",
+ "@ID", family, "@CODE", code.Trim(), "@TYPE", kind.Trim(), "@DEPT", department.Trim(), "@OWNER", owner, "@DAYS", days, "@RESERVED", If(reserved, 1, 0))
     End Sub
     Public Sub Archive(family As Integer, revision As String, reason As String, archived As Boolean)
         If String.IsNullOrWhiteSpace(reason) Then Throw New ArgumentException("İşlem gerekçesi zorunludur.")

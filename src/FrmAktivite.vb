@@ -194,8 +194,9 @@ Public Class FrmAktivite
                               "SELECT CAST(SCOPE_IDENTITY() AS INT)"
             Cmd.Parameters.AddWithValue("@DOCAKTMODUL", CInt(Mdl))
             Cmd.Parameters.AddWithValue("@DOCAKTREFNO", RefNo)
-            ' Docs notes are stored under the fixed code DOC_NOTE, not under Kod.
-            Cmd.Parameters.AddWithValue("@DOCAKTKOD", If(Mdl = ObredexKaliteCommon.Obredex.Doc.Enums.Modul.Docs, "DOC_NOTE", If(Kod, String.Empty)))
+            ' Docs notes with a blank Kod are stored under the fixed code DOC_NOTE, others under
+            ' Kod, which the list filters on.
+            Cmd.Parameters.AddWithValue("@DOCAKTKOD", If(Mdl = ObredexKaliteCommon.Obredex.Doc.Enums.Modul.Docs AndAlso If(Kod, String.Empty).Trim = "", "DOC_NOTE", If(Kod, String.Empty)))
             ' Only the date part is stored. A note dated 14:35 on a day is saved as midnight of
             ' that day.
             Cmd.Parameters.AddWithValue("@DOCAKTTAR", Tarih.Date)

@@ -67,7 +67,7 @@ Public Class FrmAktiviteList
             Grd.ListeAyar(50, True)
             Liste()
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -96,6 +96,8 @@ Public Class FrmAktiviteList
 
         Catch ex As Exception
             Msg.Hata(ex)
+        Finally
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
         End Try
 
     End Sub

@@ -57,6 +57,8 @@ Partial Public Class FrmDocument
                     ' The name is trimmed before matching, so surrounding spaces in a folder name
                     ' do not stop it from matching.
                     sonKlasor = sonKlasor.Trim
+                    ' A name that is not a number matches no FOLID, so it is skipped before the query.
+                    If Not Integer.TryParse(sonKlasor, Nothing) Then Continue For
                     cm.Parameters("@FOLID").Value = sonKlasor
                     Dim da As New SqlClient.SqlDataAdapter(cm)
                     Dim dt1 As New DataTable
@@ -205,9 +207,10 @@ Partial Public Class FrmDocument
 
             ' Doğrudan detay verilerini yükle
             SeciliDokumanBilgileriniYukle()
-        Catch
+        Catch ex As Exception
             ' Clearing the flag here means an error during the focus change never leaves it set.
             _ortaGridYukleniyor = False
+            Msg.Hata(ex)
         End Try
     End Sub
 

@@ -277,8 +277,12 @@ Partial Public Class FrmDocument
             Catch
                 ' On any failure the database is rolled back and the file side is undone. A
                 ' backed-up earlier file is copied back over the target, and a file this call
-                ' created is deleted. Then the error is rethrown to the outer handler.
-                oTrans.Rollback()
+                ' created is deleted. Then the error is rethrown to the outer handler. Rollback can
+                ' itself throw when the server has already ended the transaction, so it is wrapped.
+                Try
+                    oTrans.Rollback()
+                Catch
+                End Try
                 If gecmisDosyaYedegi <> "" AndAlso File.Exists(gecmisDosyaYedegi) Then
                     File.Copy(gecmisDosyaYedegi, yeniDosyaYolu, True)
                 End If
@@ -520,8 +524,8 @@ Partial Public Class FrmDocument
                 Case "Açıklama Satırını Göster/Gizle"
                     GridView1.OptionsView.ShowPreview = Not GridView1.OptionsView.ShowPreview
             End Select
-        Catch
-
+        Catch ex As Exception
+            Msg.Hata(ex)
         End Try
 
     End Sub

@@ -134,6 +134,7 @@ Partial Public Class FrmDocument
             Dim x As New FrmAktivite(Modul.Dokuman, CurrentFamily(), "", txtRevNo.Text)
             x.Yeni()
             x.ShowDialog()
+            x.Dispose()
             ' The activity list is reloaded however the dialog was closed.
             AktiviteleriYukle()
         Catch ex As Exception

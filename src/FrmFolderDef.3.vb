@@ -20,8 +20,9 @@ Partial Public Class FrmFolderDef
     Dim Msg As New Messages
     Dim kayitTakibi As New ObredexKaliteCommon.KayitDegisiklikTakibi(Me)
     ''' <summary>
-    ''' True means KlasorKaydet writes no TFOLYET rows. Only BtnKullEkle_Click sets it to False, and
-    ''' FormuTemizle sets it back to True.
+    ''' True means KlasorKaydet writes no TFOLYET rows. EskiKlasor sets it to False for a folder
+    ''' with rows of its own, as do BtnKullEkle_Click and the row delete button; FormuTemizle and
+    ''' "Üstten Devral" set it back to True.
     ''' </summary>
     Private inheritPermissionSave As Boolean = True
     ''' <summary>
@@ -388,6 +389,8 @@ Partial Public Class FrmFolderDef
                 If Not eklenenKlasorYollari.Add(klasorAdi) Then
                     Continue For
                 End If
+                ' A name that is not a number matches no FOLID, so it is skipped before the query.
+                If Not Integer.TryParse(klasorAdi, Nothing) Then Continue For
                 cmd.CommandText = String.Format("SELECT * FROM {0}..TFOLDER WHERE FOLID = @FOLID", SirketName)
                 cmd.Parameters.Clear()
                 ' The directory name is used as the folder id. Only directories that match a

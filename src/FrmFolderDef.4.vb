@@ -92,6 +92,7 @@ Partial Public Class FrmFolderDef
         ' Change tracking is paused while the fields are filled, so loading does not count as an
         ' edit. The Using block disposes the returned object even when an exception escapes.
         Using kayitTakibi.TakibiDurdur()
+            Dim DRD As SqlDataReader = Nothing
             Try
                 ' Only the path and name come from the node, or from the root and an empty name
                 ' when no node is focused.
@@ -107,7 +108,7 @@ Partial Public Class FrmFolderDef
                     ' parameter.
                     Komut.CommandText = String.Format("SELECT * FROM {0}..TFOLDER WHERE FOLID = @FOLID", ObredexCommon.Islemler.SirketName)
                     Komut.Parameters.AddWithValue("@FOLID", FolderId)
-                    Dim DRD As SqlDataReader = Komut.ExecuteReader
+                    DRD = Komut.ExecuteReader
                     If DRD.Read Then
                         txtFolderName.Text = DRD("FOLNAME").ToString.Trim
                         txtId.Text = FolderId
@@ -127,7 +128,7 @@ Partial Public Class FrmFolderDef
                         txtOA9.Text = DRD("FOLPRIVATE9").ToString.Trim
                         txtOA10.Text = DRD("FOLPRIVATE10").ToString.Trim
                         ' Each flag must hold text CBool accepts, such as True, False or a number.
-                        ' Anything else ends the load in the handler below.
+                        ' Anything else ends the load in the handler below, which closes the reader.
                         ceOA1.Checked = CBool(DRD("FOLPRIFLAG1").ToString.Trim)
                         ceOA2.Checked = CBool(DRD("FOLPRIFLAG2").ToString.Trim)
                         ceOA3.Checked = CBool(DRD("FOLPRIFLAG3").ToString.Trim)
@@ -184,6 +185,7 @@ Partial Public Class FrmFolderDef
 
 
             Catch ex As Exception
+                If DRD IsNot Nothing Then DRD.Close()
                 Msg.Hata(ex)
             End Try
         End Using

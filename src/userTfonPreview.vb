@@ -32,11 +32,12 @@ Public Class userTfonPreview
     End Sub
 
     ''' <summary>
-    ''' Earlier viewers are removed first. A missing file or an unknown extension leaves the control
-    ''' empty, and any error is ignored.
+    ''' Earlier viewers are disposed and removed first. A missing file or an unknown extension
+    ''' leaves the control empty, and any error is ignored.
     ''' </summary>
     Public Sub MyShow()
         Try
+            For Each viewer As Control In Me.Controls.Cast(Of Control)().ToList() : viewer.Dispose() : Next
             Me.Controls.Clear()
             If My.Computer.FileSystem.FileExists(Path) Then
                 Dim FileInf As New FileInfo(Path)

@@ -270,8 +270,12 @@ Public Class DokumanTests
             BaslikDugmesi(form, "Önizleme")
             Pompala(500)
             Dim onizleme = menu.MdiChildren.OfType(Of FrmDocumentPreview)().Single()
-            Assert.NotNull(onizleme.DocumentViewer.Controls.OfType(Of userTfonPreviewPdf)().Single().Controls(0).Controls.OfType(Of PictureBox)().First().Image)
+            Dim sayfa = onizleme.DocumentViewer.Controls.OfType(Of userTfonPreviewPdf)().Single()
+            Assert.NotNull(sayfa.Controls(0).Controls.OfType(Of PictureBox)().First().Image)
             Assert.Equal(3, Aktiviteler(docId).Where(Function(a) a = "4DOC_VIEW").Count())
+            ' Showing a file again disposes the earlier viewer.
+            onizleme.DocumentViewer.MyShow(onizleme.DocumentPath)
+            Assert.True(sayfa.IsDisposed)
             menu.Close()
         End Using
     End Sub
@@ -300,6 +304,13 @@ Public Class DokumanTests
             Dim liste = DirectCast(form.GridControl2.DataSource, DataTable)
             Assert.Contains(liste.AsEnumerable(), Function(r) r("ACTIONNAME").ToString() = "Not Eklendi" AndAlso r("DOCAKTACIKLAMA").ToString() = "Eğitim verildi")
             Assert.Contains(liste.AsEnumerable(), Function(r) r("ACTIONNAME").ToString() = "Oluşturuldu")
+            ' A note opened under a code is listed under that code.
+            Using kodlu As New FrmAktivite(ObredexKaliteCommon.Obredex.Doc.Enums.Modul.Docs, docId, "EGITIM")
+                kodlu.Yeni()
+                kodlu.txtAciklama.Text = "Kodlu not"
+                kodlu.BarButtonItem1.PerformClick()
+                Assert.Contains(DirectCast(kodlu.GridControl2.DataSource, DataTable).AsEnumerable(), Function(r) r("DOCAKTACIKLAMA").ToString() = "Kodlu not")
+            End Using
             menu.Close()
         End Using
     End Sub

@@ -38,6 +38,8 @@ Public Class IzlenebilirlikTests
             Dim trace = New DokumanIzlenebilirlik(ObredexCommon.Islemler.Command.Connection.ConnectionString)
             Assert.Throws(Of ArgumentException)(Sub() trace.SaveInfo(family, "0001", "PR-012", "", "", "", 3651))
             Assert.Throws(Of ArgumentException)(Sub() trace.SaveInfo(family, "0001", "PR-012", "", "", "", 0))
+            ' A code in the form new families are given ('DOC-' and an id) would block that family.
+            Assert.Throws(Of SqlException)(Sub() trace.SaveInfo(family, "0001", "doc-" & (family + 1000), "", "", "", 180))
             Assert.Equal(180, CInt(Bilgi(family)("REVIEWDAYS")))
             menu.Close()
         End Using
@@ -135,6 +137,10 @@ Public Class IzlenebilirlikTests
             Assert.Equal("ADMIN", row("REVIEWER"))
             Assert.Equal(Date.Today.AddDays(30), CDate(row("NEXTREVIEW")).Date)
             Assert.Equal(Date.Today.AddDays(30).ToString("dd.MM.yyyy"), form.txtNextReview.Text)
+            ' After an older review, a publish restarted the cycle today: saving the identity keeps that start.
+            Komut("UPDATE SIRKET..TDOCINFO SET LASTREVIEW=@OLD WHERE FAMILYID=@ID", "@OLD", Date.Today.AddDays(-100), "@ID", docId)
+            Call New DokumanIzlenebilirlik(ObredexCommon.Islemler.Command.Connection.ConnectionString).SaveInfo(docId, "0001", row("DOCCODE").ToString(), "", "", "", 30)
+            Assert.Equal(Date.Today.AddDays(30), CDate(Bilgi(docId)("NEXTREVIEW")).Date)
             menu.Close()
         End Using
     End Sub
