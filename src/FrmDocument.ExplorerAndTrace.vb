@@ -9,12 +9,9 @@ Imports DevExpress.XtraTreeList.Nodes
 Imports ObredexCommon
 Imports ObredexKaliteCommon
 Imports ObredexKaliteCommon.Obredex.Doc
-Imports ObredexKaliteCommon.Obredex.SQL
-Imports ObredexKaliteCommon.ObredexKaliteCommonSnippets
 Imports ObredexForms
 Imports DevExpress.XtraTreeList
 Imports DevExpress.XtraBars
-Imports DevExpress.XtraVerticalGrid.Rows
 
 Partial Public Class FrmDocument
     Inherits DevExpress.XtraEditors.XtraForm

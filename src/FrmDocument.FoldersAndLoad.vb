@@ -1,4 +1,3 @@
-Imports DevExpress.Data.Helpers
 Imports DevExpress.Utils
 Imports ObredexCommon
 

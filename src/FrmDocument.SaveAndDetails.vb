@@ -3,7 +3,6 @@ Imports System.IO
 Imports DevExpress.Utils
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraBars.Docking2010
-Imports DevExpress.XtraEditors.ButtonPanel
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraBars.Navigation
@@ -11,7 +10,6 @@ Imports DevExpress.XtraTreeList
 Imports ObredexCommon
 Imports ObredexKaliteCommon
 Imports ObredexForms
-Imports ObredexPreview
 
 Partial Public Class FrmDocument
     Inherits DevExpress.XtraEditors.XtraForm

@@ -3,7 +3,6 @@ Imports System.Data.SqlClient
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraEditors
 Imports ObredexKaliteCommon
-Imports ObredexKaliteCommon.IslDefs
 Imports ObredexKaliteCommon.Obredex.Doc.Enums
 Imports System.IO
 Partial Public Class FrmDocument

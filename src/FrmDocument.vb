@@ -7,13 +7,10 @@ Imports System.IO
 Imports System.Runtime.InteropServices
 Imports System.Security.Cryptography
 Imports System.Windows.Forms
-Imports DevExpress.Utils.MVVM
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Controls
-Imports DevExpress.XtraEditors.DXErrorProvider
 Imports DevExpress.XtraEditors.Repository
 Imports DevExpress.XtraTreeList.Nodes
-Imports SelviDor.DokumanNode
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class FrmDocument

@@ -3,7 +3,6 @@ Imports System.Data.SqlClient
 Imports DevExpress.XtraEditors.Controls
 Imports ObredexCommon.Obredex.Editors
 Imports ObredexKaliteCommon
-Imports ObredexKaliteCommon.Login
 
 Partial Public Class FrmFolderDef
     Inherits DevExpress.XtraEditors.XtraForm

@@ -1,5 +1,4 @@
 Imports DevExpress.XtraEditors.Controls
-Imports DevExpress.XtraDiagram
 Imports DevExpress.XtraEditors.Repository
 Public Class Repository
     Public Class Aktiviteler
