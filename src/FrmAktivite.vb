@@ -66,22 +66,22 @@ Public Class FrmAktivite
         ' first row Versions returns, if there is one.
         revision = If(String.IsNullOrWhiteSpace(_revision), "0001", _revision)
         If Mdl = ObredexKaliteCommon.Obredex.Doc.Enums.Modul.Docs AndAlso String.IsNullOrWhiteSpace(_revision) Then
-            Dim devisionData As DataTable = New DokumanIzlenebilirlik(Baglan.ConnectionString).Versions(_RefNo, False)
-            If devisionData.Rows.Count > 0 Then
-                revision = devisionData.Rows(0)("REVNO").ToString
+            Dim revisionData As DataTable = New DokumanIzlenebilirlik(Baglan.ConnectionString).Versions(_RefNo, False)
+            If revisionData.Rows.Count > 0 Then
+                revision = revisionData.Rows(0)("REVNO").ToString
             End If
         End If
         Dim FilterData As New DataTable
         FilterData.Columns.Add("id", GetType(Integer))
         FilterData.Columns.Add("name", GetType(String))
-        Dim OutData As DataTable = New ObredexKaliteCommon.Obredex.Doc.Enums().AktiviteTypeData()
-        For cx As Integer = 0 To OutData.Rows.Count - 1
+        Dim aktiviteTipleri As DataTable = New ObredexKaliteCommon.Obredex.Doc.Enums().AktiviteTypeData()
+        For cx As Integer = 0 To aktiviteTipleri.Rows.Count - 1
             ' For Docs only activity type 2 is offered. This matches the value Yeni presets and
             ' the value the insert always writes for Docs.
-            If Mdl = ObredexKaliteCommon.Obredex.Doc.Enums.Modul.Docs AndAlso CInt(OutData(cx)(0)) <> 2 Then
+            If Mdl = ObredexKaliteCommon.Obredex.Doc.Enums.Modul.Docs AndAlso CInt(aktiviteTipleri(cx)(0)) <> 2 Then
                 Continue For
             End If
-            FilterData.Rows.Add(OutData(cx)(0), OutData(cx)(1))
+            FilterData.Rows.Add(aktiviteTipleri(cx)(0), aktiviteTipleri(cx)(1))
         Next
         txtAktiviteTipi.Properties.DataSource = FilterData
         txtAktiviteTipi.Properties.ValueMember = "id"
@@ -187,7 +187,7 @@ Public Class FrmAktivite
             Dim Tarih As Date = If(txtTarih.EditValue Is Nothing, Date.Now, CDate(txtTarih.EditValue))
             ' The adder and add time come from the current user and clock, not from the read-only
             ' fields.
-            Dim EkleyenKullanicKodu As String = Islemler.KulKod
+            Dim EkleyenKullaniciKodu As String = Islemler.KulKod
             Dim EkleyenTarihi As Date = Date.Now
             Cmd.CommandText = "INSERT INTO " & Islemler.SirketName & "..TDOCAKT(DOCAKTMODUL,DOCAKTREFNO,DOCAKTKOD,DOCAKTTAR,DOCAKTTIPI,DOCAKTACIKLAMA,DOCAKTOKMSG,DOCAKTILKKULKOD,DOCAKTILKTAR,DOCAKTREVNO)" & vbCrLf &
                               "VALUES(@DOCAKTMODUL,@DOCAKTREFNO,@DOCAKTKOD,@DOCAKTTAR,@DOCAKTTIPI,@DOCAKTACIKLAMA,@DOCAKTOKMSG,@DOCAKTILKKULKOD,@DOCAKTILKTAR,@DOCAKTREVNO);" & vbCrLf &
@@ -204,7 +204,7 @@ Public Class FrmAktivite
             Cmd.Parameters.AddWithValue("@DOCAKTACIKLAMA", txtAciklama.Text.Trim)
             ' The same note text goes into both DOCAKTACIKLAMA and DOCAKTOKMSG.
             Cmd.Parameters.AddWithValue("@DOCAKTOKMSG", txtAciklama.Text.Trim)
-            Cmd.Parameters.AddWithValue("@DOCAKTILKKULKOD", EkleyenKullanicKodu)
+            Cmd.Parameters.AddWithValue("@DOCAKTILKKULKOD", EkleyenKullaniciKodu)
             Cmd.Parameters.AddWithValue("@DOCAKTILKTAR", EkleyenTarihi)
             Cmd.Parameters.AddWithValue("@DOCAKTREVNO", revision)
             ' SCOPE_IDENTITY returns the new row id. Putting it in txtId makes a second save of
@@ -250,7 +250,7 @@ Public Class FrmAktivite
                     ' The insert has no column for related users, so this field is only cleared.
                     txtIlgili.EditValue = Nothing
                     txtEkleyen.EditValue = Dr("DOCAKTILKKULKOD").ToString.Trim
-                    txtEkleyenTarih.EditValue = CDate(Dr("DOCAKTILKTAR").ToString)
+                    txtEkleyenTarih.EditValue = CDate(Dr("DOCAKTILKTAR"))
                     txtId.Text = CStr(Id)
                     BarButtonItem1.Enabled = False
                     BarButtonItem4.Enabled = False

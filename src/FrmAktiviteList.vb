@@ -81,9 +81,9 @@ Public Class FrmAktiviteList
             Dim Komut As New SqlClient.SqlCommand
             Komut.Connection = Baglan
             AktiviteListeKomutunuHazirla(Komut)
-            Dim Adptr As New SqlClient.SqlDataAdapter(Komut)
+            Dim Da As New SqlClient.SqlDataAdapter(Komut)
             Dim DT As New DataTable
-            Adptr.Fill(DT)
+            Da.Fill(DT)
 
             Dim i As Integer
             For i = 0 To DT.Rows.Count - 1

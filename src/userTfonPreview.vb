@@ -5,7 +5,7 @@ Public Class userTfonPreview
     ''' These are compared with EndsWith against the lower-cased extension, so every entry must be
     ''' lower case.
     ''' </summary>
-    Private ImageExt As Object() = New String() {"jpg", "png", "tif", "bmp", "jpeg", "gif"}
+    Private ImageExt As String() = {"jpg", "png", "tif", "bmp", "jpeg", "gif"}
     Public Sub New(FilePath As String)
 
 
@@ -43,21 +43,21 @@ Public Class userTfonPreview
                 Dim FileInf As New FileInfo(Path)
                 Dim Ext As String = FileInf.Extension.ToLower
 
-                Dim Control As Boolean = False
+                Dim gosterildi As Boolean = False
 
                 ' FileInfo.Extension keeps the leading dot, so matching is done on the suffix
                 ' only.
                 If Ext.EndsWith("pdf") Then
                     Me.Controls.Add(New userTfonPreviewPdf(Path) With {.Dock = DockStyle.Fill})
-                    Control = True
+                    gosterildi = True
                     Exit Sub
                 End If
 
-                If Not Control Then
+                If Not gosterildi Then
                     For Each item As String In ImageExt
                         If Ext.EndsWith(item) Then
                             Me.Controls.Add(New userTfonPreviewpic(Path) With {.Dock = DockStyle.Fill})
-                            Control = True
+                            gosterildi = True
                             Exit For
                         End If
                     Next
