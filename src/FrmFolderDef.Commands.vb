@@ -15,13 +15,12 @@ Partial Public Class FrmFolderDef
 
             txtName.Text = _Node.GetValue(0).ToString.Trim
             Dim Path As String = _Node.GetValue(1).ToString
-            Dim I As Integer
 
             ' A saved folder's node path includes the folder itself, so the path box shows its
             ' parent. GetParent returns Nothing for a drive root.
             If CInt(_Node.GetValue(2)) > 0 Then
-                Dim Dir As IO.DirectoryInfo = IO.Directory.GetParent(Path)
-                txtPath.Text = If(Dir Is Nothing, Path, Dir.FullName)
+                Dim ustKlasor As IO.DirectoryInfo = IO.Directory.GetParent(Path)
+                txtPath.Text = If(ustKlasor Is Nothing, Path, ustKlasor.FullName)
             Else
                 txtPath.Text = Path
             End If
@@ -29,8 +28,7 @@ Partial Public Class FrmFolderDef
             secilenKlasor(e.Node)
             ' An id of 0 or less means an unsaved node, and the form is cleared rather than
             ' loaded.
-            I = CInt(_Node.GetValue(2))
-            EskiKlasor(I)
+            EskiKlasor(CInt(_Node.GetValue(2)))
 
         Catch x As Exception
             Msg.Hata(x)
@@ -114,8 +112,8 @@ Partial Public Class FrmFolderDef
                         Dim Path As String = If(_Node Is Nothing, ObredexKaliteCommon.Islemler.geceliRoot, _Node.GetValue(1).ToString)
                         ' The node path ends with this folder, so its parent is shown. A root path
                         ' falls back to the configured root.
-                        Dim Dir As IO.DirectoryInfo = IO.Directory.GetParent(Path)
-                        txtPath.Text = If(Dir Is Nothing, ObredexKaliteCommon.Islemler.geceliRoot, Dir.FullName)
+                        Dim ustKlasor As IO.DirectoryInfo = IO.Directory.GetParent(Path)
+                        txtPath.Text = If(ustKlasor Is Nothing, ObredexKaliteCommon.Islemler.geceliRoot, ustKlasor.FullName)
                         txtOA1.Text = DRD("FOLPRIVATE1").ToString.Trim
                         txtOA2.Text = DRD("FOLPRIVATE2").ToString.Trim
                         txtOA3.Text = DRD("FOLPRIVATE3").ToString.Trim
@@ -269,7 +267,7 @@ Partial Public Class FrmFolderDef
         End Try
     End Sub
 
-    Private Sub BarButtonItem7_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnAktivite.ItemClick
+    Private Sub btnAktivite_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnAktivite.ItemClick
         Try
             ' The history needs a saved folder id, and the text must be an integer for CInt below.
             If txtId.Text.Trim = "" Then
