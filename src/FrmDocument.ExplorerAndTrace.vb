@@ -315,8 +315,8 @@ Partial Public Class FrmDocument
         txtDocumentDepartment.Text = row("DEPARTMENT").ToString
         lookDocumentOwner.EditValue = row("OWNERKUL").ToString
         spinReviewDays.EditValue = row("REVIEWDAYS")
-        txtLastReview.Text = If(row.IsNull("LASTREVIEW"), "Henüz gözden geçirilmedi", CDate(If(row.IsNull("LASTREVIEW"), Date.MinValue, row("LASTREVIEW"))).ToString("dd.MM.yyyy HH:mm"))
-        txtNextReview.Text = If(row.IsNull("NEXTREVIEW"), "Yayın sonrası planlanır", CDate(If(row.IsNull("NEXTREVIEW"), Date.MinValue, row("NEXTREVIEW"))).ToString("dd.MM.yyyy"))
+        txtLastReview.Text = If(row.IsNull("LASTREVIEW"), "Henüz gözden geçirilmedi", CDate(row("LASTREVIEW")).ToString("dd.MM.yyyy HH:mm"))
+        txtNextReview.Text = If(row.IsNull("NEXTREVIEW"), "Yayın sonrası planlanır", CDate(row("NEXTREVIEW")).ToString("dd.MM.yyyy"))
         txtReviewBy.Text = UserName(row("REVIEWER"))
         For Each editor In New BaseEdit() {txtDocumentCode, txtDocumentType, txtDocumentDepartment, lookDocumentOwner, spinReviewDays, memoReviewOutcome}
             ' Editors become read-only without write rights or when the document is archived.

@@ -50,8 +50,7 @@ Partial Public Class FrmDocument
             ' permissions and listing.
             _Node = If(secilenSatir Is Nothing, e.Node, e.Node.ParentNode)
             lblPath.Caption = _Node.GetValue(1).ToString()
-            Dim DirInfo As DirectoryInfo = New DirectoryInfo(_Node.GetValue(1).ToString())
-            lblFolderID.Caption = DirInfo.Name
+            lblFolderID.Caption = New DirectoryInfo(_Node.GetValue(1).ToString()).Name
             KlasorYetkileriniUygula()
             ' Subfolders are loaded on selection only until the explorer is marked ready.
             If Not explorerReady Then Klasorler(_Node)

@@ -8,23 +8,23 @@ Partial Public Class FrmDocument
 
     ' KlasorKayitlariniGetir: Klasör kayıtlarını getir
     Private Function KlasorKayitlariniGetir(ustYol As String) As DataTable
-        Dim dtTim As New DataTable
-        dtTim.Columns.Add("FOLID", GetType(String))
-        dtTim.Columns.Add("FOLNAME", GetType(String))
-        dtTim.Columns.Add("FOLPRIVATE1", GetType(String))
-        dtTim.Columns.Add("FOLPRIVATE2", GetType(String))
-        dtTim.Columns.Add("FOLPRIVATE3", GetType(String))
-        dtTim.Columns.Add("FOLPRIVATE4", GetType(String))
-        dtTim.Columns.Add("FOLPRIVATE5", GetType(String))
-        dtTim.Columns.Add("FOLPRIVATE6", GetType(String))
-        dtTim.Columns.Add("FOLPRIVATE7", GetType(String))
-        dtTim.Columns.Add("FOLPRIVATE8", GetType(String))
-        dtTim.Columns.Add("FOLPRIVATE9", GetType(String))
-        dtTim.Columns.Add("FOLPRIVATE10", GetType(String))
+        Dim klasorKayitlari As New DataTable
+        klasorKayitlari.Columns.Add("FOLID", GetType(String))
+        klasorKayitlari.Columns.Add("FOLNAME", GetType(String))
+        klasorKayitlari.Columns.Add("FOLPRIVATE1", GetType(String))
+        klasorKayitlari.Columns.Add("FOLPRIVATE2", GetType(String))
+        klasorKayitlari.Columns.Add("FOLPRIVATE3", GetType(String))
+        klasorKayitlari.Columns.Add("FOLPRIVATE4", GetType(String))
+        klasorKayitlari.Columns.Add("FOLPRIVATE5", GetType(String))
+        klasorKayitlari.Columns.Add("FOLPRIVATE6", GetType(String))
+        klasorKayitlari.Columns.Add("FOLPRIVATE7", GetType(String))
+        klasorKayitlari.Columns.Add("FOLPRIVATE8", GetType(String))
+        klasorKayitlari.Columns.Add("FOLPRIVATE9", GetType(String))
+        klasorKayitlari.Columns.Add("FOLPRIVATE10", GetType(String))
 
         ' A missing parent directory returns the empty table with its full column set, so callers
         ' can still bind it to a grid.
-        If System.IO.Directory.Exists(ustYol) = False Then Return dtTim
+        If System.IO.Directory.Exists(ustYol) = False Then Return klasorKayitlari
         Using cn As New SqlClient.SqlConnection(Baglan.ConnectionString)
             cn.Open()
             Using cm As New SqlClient.SqlCommand
@@ -65,19 +65,19 @@ Partial Public Class FrmDocument
                     If dt1.Rows.Count > 0 Then
                         ' FOLID is read back as text and converted with CInt, so a non-numeric
                         ' FOLID throws here.
-                        Dim kyb = KlasorYetkisiniGetir(CInt(dt1.Rows(0)("FOLID")))
-                        Dim yetkiliKlasor = kyb.Okuma OrElse kyb.Yazma OrElse kyb.Silme _
-                            OrElse kyb.Goruntuleme OrElse kyb.OnayaGonderme OrElse kyb.Onaylama
+                        Dim klasorYetkisi = KlasorYetkisiniGetir(CInt(dt1.Rows(0)("FOLID")))
+                        Dim yetkiliKlasor = klasorYetkisi.Okuma OrElse klasorYetkisi.Yazma OrElse klasorYetkisi.Silme _
+                            OrElse klasorYetkisi.Goruntuleme OrElse klasorYetkisi.OnayaGonderme OrElse klasorYetkisi.Onaylama
 
                         ' A folder is listed when the user holds any right on it, and the archive
                         ' right alone is enough. Only the first matching row is imported.
-                        If yetkiliKlasor OrElse kyb.Arsivleme Then dtTim.ImportRow(dt1.Rows(0))
+                        If yetkiliKlasor OrElse klasorYetkisi.Arsivleme Then klasorKayitlari.ImportRow(dt1.Rows(0))
                     End If
                 Next
             End Using
         End Using
 
-        Return dtTim
+        Return klasorKayitlari
     End Function
 
     Private Function KlasorYetkisiniGetir(folderId As Integer) As KlasorYetkiBilgisi
@@ -447,8 +447,8 @@ Partial Public Class FrmDocument
                 ' true.
                 cm.CommandText = $"SELECT TOP 1 1 FROM {Islemler.SirketName}..TDOCAKT WITH(NOLOCK) WHERE DOCAKTREFNO=@DOCAKTREFNO AND DOCAKTTIPI IN (@ONAYLANDI,@YURURLUGEALINDI)"
                 cm.Parameters.AddWithValue("@DOCAKTREFNO", referansNo)
-                cm.Parameters.AddWithValue("@ONAYLANDI", 6)
-                cm.Parameters.AddWithValue("@YURURLUGEALINDI", 7)
+                cm.Parameters.AddWithValue("@ONAYLANDI", ObredexKaliteCommon.AktiviteTipi.DiDokumanOnaylandi)
+                cm.Parameters.AddWithValue("@YURURLUGEALINDI", ObredexKaliteCommon.AktiviteTipi.DiDokumanYurutuldu)
                 Dim result = cm.ExecuteScalar
                 Return result IsNot Nothing AndAlso Not IsDBNull(result)
             End Using

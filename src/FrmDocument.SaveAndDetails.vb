@@ -174,7 +174,7 @@ Partial Public Class FrmDocument
                     oCmd.ExecuteNonQuery()
 
                     If Not revizyonOlusacak Then
-                        aktivite.Create(Obredex.Doc.Enums.Modul.Dokuman, 2, "", Islemler.KulKod, DosyaReferansNoGetir(DocID, revizyonKaynakDocBagId), "", _
+                        aktivite.Create(Obredex.Doc.Enums.Modul.Dokuman, Obredex.Doc.Enums.AktiviteType.Duzeltme, "", Islemler.KulKod, DosyaReferansNoGetir(DocID, revizyonKaynakDocBagId), "", _
                                         Islemler.KulAdi & " Tarafından Düzenlendi.", RevNo)
                     Else
                         aktivite.Create(Obredex.Doc.Enums.Modul.Dokuman, 3, revizyonNotu, Islemler.KulKod, DosyaReferansNoGetir(DocID, revizyonKaynakDocBagId), "",
@@ -230,7 +230,7 @@ Partial Public Class FrmDocument
                         aktivite.Create(Obredex.Doc.Enums.Modul.Dokuman, 3, revizyonNotu, Islemler.KulKod, DosyaReferansNoGetir(DocID, revizyonKaynakDocBagId), "",
                                         Islemler.KulAdi & " tarafından revize edildi.", RevNo)
                     Else
-                        aktivite.Create(Obredex.Doc.Enums.Modul.Dokuman, 1, "", Islemler.KulKod, DosyaReferansNoGetir(DocID, revizyonKaynakDocBagId), "", _
+                        aktivite.Create(Obredex.Doc.Enums.Modul.Dokuman, Obredex.Doc.Enums.AktiviteType.Ekleme, "", Islemler.KulKod, DosyaReferansNoGetir(DocID, revizyonKaynakDocBagId), "", _
                                         Islemler.KulAdi & " Tarafından Oluşturuldu.", RevNo)
                     End If
                 End If

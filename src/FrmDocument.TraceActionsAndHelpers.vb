@@ -80,9 +80,9 @@ Partial Public Class FrmDocument
         Try
             If ViewLinkedDocuments.FocusedRowHandle < 0 Then Return
             Dim versions = Trace.Versions(CInt(ViewLinkedDocuments.GetFocusedRowCellValue("TARGETID")), False)
-            Dim cat = DokumanIzlenebilirlik.Catalogue(versions, 0)
-            If cat.Rows.Count = 0 Then Return
-            Dim row = cat.Rows(0)
+            Dim catalogue = DokumanIzlenebilirlik.Catalogue(versions, 0)
+            If catalogue.Rows.Count = 0 Then Return
+            Dim row = catalogue.Rows(0)
             ' Permission is checked on the linked document's own folder, not on the folder
             ' currently open.
             If Not KlasorYetkisiniGetir(CInt(row("DOCFOLID"))).Goruntuleme Then
@@ -221,8 +221,8 @@ Partial Public Class FrmDocument
             ' lack of permission.
             For Each row As DataRow In versions.Rows
                 Dim folderId As Integer = CInt(row("DOCFOLID"))
-                Dim kalici_folder As KlasorYetkiBilgisi = KlasorYetkisiniGetir(folderId)
-                If Not kalici_folder.Silme Then
+                Dim permission As KlasorYetkiBilgisi = KlasorYetkisiniGetir(folderId)
+                If Not permission.Silme Then
                     Msg.Mesaj("Dokümanın tüm sürümlerinin bulunduğu klasörlerde silme yetkiniz olmalıdır.", True)
                     Return
                 End If

@@ -8,10 +8,6 @@ Imports System.IO
 Partial Public Class FrmDocument
     Inherits DevExpress.XtraEditors.XtraForm
 
-#Region "Değişkenler"
-
-#End Region
-
     Private Sub SeciliMevcutDokumaniAc()
         Try
             ' Permissions are re-applied before each check, so the decision uses the currently
@@ -130,10 +126,10 @@ Partial Public Class FrmDocument
                 Exit Sub
             End If
 
-            Dim x As New FrmAktivite(Modul.Dokuman, CurrentFamily(), "", txtRevNo.Text)
-            x.Yeni()
-            x.ShowDialog()
-            x.Dispose()
+            Dim aktiviteFormu As New FrmAktivite(Modul.Dokuman, CurrentFamily(), "", txtRevNo.Text)
+            aktiviteFormu.Yeni()
+            aktiviteFormu.ShowDialog()
+            aktiviteFormu.Dispose()
             ' The activity list is reloaded however the dialog was closed.
             AktiviteleriYukle()
         Catch ex As Exception

@@ -30,10 +30,6 @@ Partial Public Class FrmDocument
     Private _aktifKlasorYetkisi As KlasorYetkiBilgisi
     Private folderPermissionSnapshot As KlasorYetkiMiras
 
-#Region "Revizyon state"
-
-#End Region
-
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
