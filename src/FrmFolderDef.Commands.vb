@@ -25,7 +25,7 @@ Partial Public Class FrmFolderDef
                 txtPath.Text = Path
             End If
 
-            secilenKlasor(e.Node)
+            AltKlasorleriYukle(e.Node)
             ' An id of 0 or less means an unsaved node, and the form is cleared rather than
             ' loaded.
             EskiKlasor(CInt(_Node.GetValue(2)))

@@ -279,7 +279,7 @@ Partial Public Class FrmFolderDef
             Next
 
             ' The directory is named after the folder id, not its caption. For example, path
-            ' "root\12" and id 57 give "root\12\57". secilenKlasor depends on this, because it
+            ' "root\12" and id 57 give "root\12\57". AltKlasorleriYukle depends on this, because it
             ' looks up each directory name as a FOLID.
             Dim klasorYolu As String = System.IO.Path.Combine(txtPath.Text.Trim, FolId.ToString)
 
@@ -296,7 +296,7 @@ Partial Public Class FrmFolderDef
             Bekle = False
             Msg.Mesaj(Msg.Saved, False)
 
-            If _Node IsNot Nothing Then secilenKlasor(_Node)
+            If _Node IsNot Nothing Then AltKlasorleriYukle(_Node)
             ' A new folder's own node is focused, so its path box shows its parent, not the parent's.
             If _Node IsNot Nothing AndAlso CInt(_Node.GetValue(2)) <> FolId Then TreeList1.FocusedNode = If(_Node.Nodes.Cast(Of TreeListNode)().FirstOrDefault(Function(n) CInt(n.GetValue(2)) = FolId), _Node)
             EskiKlasor(FolId)
@@ -327,7 +327,7 @@ Partial Public Class FrmFolderDef
             BaglantiAc()
             KullanicilariYukle()
             Dim kokKlasor = New System.IO.DirectoryInfo(ObredexKaliteCommon.Islemler.geceliRoot)
-            ' Node values are caption, full path and id. The 0 id is what lets secilenKlasor
+            ' Node values are caption, full path and id. The 0 id is what lets AltKlasorleriYukle
             ' recognise the root.
             TreeList1.AppendNode(New Object() {kokKlasor.Name, kokKlasor.FullName, 0}, 0, -1)
         Catch Ex As Exception
@@ -353,7 +353,7 @@ Partial Public Class FrmFolderDef
         GridView1.OptionsView.NewItemRowPosition = NewItemRowPosition.None
     End Sub
 
-    Public Sub secilenKlasor(node As DevExpress.XtraTreeList.Nodes.TreeListNode)
+    Public Sub AltKlasorleriYukle(node As DevExpress.XtraTreeList.Nodes.TreeListNode)
         Try
             If node Is Nothing Then Return
 
